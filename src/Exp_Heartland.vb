@@ -462,6 +462,9 @@ Public Class Exp_Heartland
             ' set the path in the connection where to extract the pay period data
             taExtSystem.Connection.ConnectionString = My.Settings.Item("TPDataConnectionString")
             taCompany.Fill(DsTPData.tblCompany)
+            ' Mono's bound ComboBox drops the first company's selection when the table fills after
+            ' binding, while bsCompany stays on it; select it again, as Windows keeps it.
+            cboxCompany.SelectedIndex = bsCompany.Position
             tpPayPeriodFileName = ""
             tpGetExportFileTmp(tpPayPeriodFileName)
             UpdatePayPeriodList(tpPayPeriodFileName)

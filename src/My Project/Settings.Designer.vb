@@ -1,0 +1,37 @@
+Namespace My
+
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings), MySettings)
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+
+        ' The connection to tpCentral's main database. The form points it at a pay period's
+        ' database for an export and back at the main one on each start, and saves it.
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\ZalvaRex\TA\tpData.mdb")> _
+        Public Property TPDataConnectionString() As String
+            Get
+                Return CType(Me("TPDataConnectionString"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("TPDataConnectionString") = value
+            End Set
+        End Property
+    End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.Paylocity.My.MySettings
+            Get
+                Return Global.Paylocity.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
