@@ -263,6 +263,8 @@ Public Class Exp_Heartland
         'Save the definitions to the definition file
         Try
             Dim tpFile = File.CreateText(tpDefinitionFileName)
+            ' GetDefinitions splits the lines on Chr(13), which WriteLine leaves out under Mono.
+            tpFile.NewLine = vbCrLf
             tpFile.WriteLine("V4.00")
             tpFile.WriteLine("*******************************")
             tpFile.WriteLine(TxtFileLocation.Text)
