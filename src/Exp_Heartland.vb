@@ -61,7 +61,8 @@ Public Class Exp_Heartland
                 TEnd = .Rows(0)("EndDatePeriod")
                 tpGetPeriodDates = True
             End With
-        Catch
+        Catch ex As Exception
+            MsgBox("The pay period data could not be read from " & PPPath & "." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Exclamation, "Heartland Export")
         End Try
     End Function
     Private Sub NavigateRecords()
@@ -352,7 +353,7 @@ Public Class Exp_Heartland
             Else
                 cboxPayPeriods.Items.Clear()
                 ' This placeholder becomes part of the pay-period path. Unless a folder of that
-                ' name exists, the export finds no tpData.mdb and does nothing.
+                ' name exists, the export finds no tpData.mdb and says so.
                 cboxPayPeriods.Items.Add("No Extracted Pay Period")
                 cboxPayPeriods.SelectedIndex = 0
             End If

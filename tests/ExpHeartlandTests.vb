@@ -156,7 +156,7 @@ INSERT INTO tblTotals VALUES (1, 60, 90, 120, 150, 180, 210, 240, 270, 300, 330)
     Public Sub APeriodWithoutDatabaseExportsNothing()
         Dim Form As Exp_Heartland = Start()
         Form.cboxPayPeriods.SelectedItem = "11-14-2026"
-        Assert.Empty(Export(Form))
+        Assert.StartsWith("The pay period data could not be read from " & Path.Combine(Root, "Acme", "11-14-2026") & "." & vbCrLf, Assert.Single(Export(Form)))
         Assert.False(Directory.Exists(Path.Combine(Root, "Out")))
         Assert.False(File.Exists(Path.Combine(Root, "Acme", "11-14-2026", "tpData.mdb")))
     End Sub
