@@ -74,7 +74,7 @@ Public Class Exp_Heartland
         Dim RecCount As Object
         Dim idx As Object
         Dim EmpName As Object
-        Dim writer As StreamWriter
+        Dim writer As StreamWriter = Nothing
         Dim tbl As DataTable
         Dim idxCo As Double
         Dim idxProfile As Double
@@ -110,106 +110,114 @@ Public Class Exp_Heartland
                     ExportFile = TxtFileLocation.Text & "\" & ExportFile & ".csv"
                 End If
                 ' CreateText replaces any existing file of the same name.
-                writer = File.CreateText(ExportFile)
-                RecCount = .Rows.Count
-                idx = 0
-                ' An empty profile table writes an empty file and still reports success.
-                Do Until idx = RecCount
-                    'loop through each employee record and write out entries
-                    idxProfile = .Rows(idx)("idxProfile")
-                    ProfName = .Rows(idx)("NameDisplay")
-                    If .Rows(idx)("Active") Then
-                        If Not IsDBNull(.Rows(idx)("AltID")) Then
-                            tpRec.Id = .Rows(idx)("AltID")
-                        Else
-                            tpRec.Id = ""
-                        End If
-                        tpRec.Det = "E"
-                        ' One active employee with no AltID ends the whole export. Lines already
-                        ' written stay in the file and no success message is shown. Inactive
-                        ' employees are skipped before this check, so they never stop the export.
-                        If tpRec.Id.Trim <> "" Then
-                            ' ClearBeforeFill is set on this adapter, so tblTotals holds only this
-                            ' profile's totals. Only its first row is read.
-                            taTotals.FillByPtrProfile(DsExtractData.tblTotals, idxProfile)
-                            tbl = DsExtractData.tblTotals
-                            If tbl.Rows.Count > 0 Then
-                                With tbl.Rows(0)
-                                    ' Only hourly profiles produce lines. Other profiles are
-                                    ' passed over without a message.
-                                    If DsExtractData.tblProfile.Rows(idx)("Hourly") Then
-                                        'convert from hourly minutes to hours decimal
-                                        tpRec.hours = Format(.Item("VacTotal") / 60, "0.00")
-                                        tpRec.detCode = TxtVac.Text
-                                        If tpRec.hours > 0 Then
-                                            ' Each line has eleven fields: company ID, AltID, an
-                                            ' empty field, earning code, "H", hours, "+", three
-                                            ' empty fields, and the quoted display name. Quoting
-                                            ' keeps a comma inside the name from splitting the
-                                            ' field.
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("HolTotal") / 60, "0.00")
-                                        tpRec.detCode = TxtHoliday.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("SickTotal") / 60, "0.00")
-                                        tpRec.detCode = TxtSick.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("OT1") / 60, "0.00")
-                                        tpRec.detCode = TxtOT1.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("OT2") / 60, "0.00")
-                                        tpRec.detCode = TxtOT2.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("OT3") / 60, "0.00")
-                                        tpRec.detCode = txtOT3.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("PTOTotal") / 60, "0.00")
-                                        tpRec.detCode = txtPTO.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("JuryTotal") / 60, "0.00")
-                                        tpRec.detCode = txtJury.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("BereavementTotal") / 60, "0.00")
-                                        tpRec.detCode = txtBereavement.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                        tpRec.hours = Format(.Item("ClockedTotal") / 60, "0.00")
-                                        ' Clocked time is written as the regular code and comes
-                                        ' last. The per-employee order is vacation, holiday, sick,
-                                        ' OT1, OT2, OT3, PTO, jury, bereavement, regular.
-                                        tpRec.detCode = TxtRegular.Text
-                                        If tpRec.hours > 0 Then
-                                            writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
-                                        End If
-                                    End If
-                                End With
+                Try
+                    writer = File.CreateText(ExportFile)
+                    RecCount = .Rows.Count
+                    idx = 0
+                    ' An empty profile table writes an empty file and still reports success.
+                    Do Until idx = RecCount
+                        'loop through each employee record and write out entries
+                        idxProfile = .Rows(idx)("idxProfile")
+                        ProfName = .Rows(idx)("NameDisplay")
+                        If .Rows(idx)("Active") Then
+                            If Not IsDBNull(.Rows(idx)("AltID")) Then
+                                tpRec.Id = .Rows(idx)("AltID")
+                            Else
+                                tpRec.Id = ""
                             End If
-                        Else
-                            EmpName = .Rows(idx)("NameLong")
-                            MsgBox("Employee '" + EmpName + "' does not have a valid Alternative ID number" + vbLf + vbTab + "check the employee profile in ZalvaRex Central", MsgBoxStyle.OkOnly, "Heartland Export")
-                            MsgBox("Export was not successful!", MsgBoxStyle.Critical)
-                            writer.Close()
-                            Return
+                            tpRec.Det = "E"
+                            ' One active employee with no AltID ends the whole export. Lines already
+                            ' written stay in the file and no success message is shown. Inactive
+                            ' employees are skipped before this check, so they never stop the export.
+                            If tpRec.Id.Trim <> "" Then
+                                ' ClearBeforeFill is set on this adapter, so tblTotals holds only this
+                                ' profile's totals. Only its first row is read.
+                                taTotals.FillByPtrProfile(DsExtractData.tblTotals, idxProfile)
+                                tbl = DsExtractData.tblTotals
+                                If tbl.Rows.Count > 0 Then
+                                    With tbl.Rows(0)
+                                        ' Only hourly profiles produce lines. Other profiles are
+                                        ' passed over without a message.
+                                        If DsExtractData.tblProfile.Rows(idx)("Hourly") Then
+                                            'convert from hourly minutes to hours decimal
+                                            tpRec.hours = Format(.Item("VacTotal") / 60, "0.00")
+                                            tpRec.detCode = TxtVac.Text
+                                            If tpRec.hours > 0 Then
+                                                ' Each line has eleven fields: company ID, AltID, an
+                                                ' empty field, earning code, "H", hours, "+", three
+                                                ' empty fields, and the quoted display name. Quoting
+                                                ' keeps a comma inside the name from splitting the
+                                                ' field.
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("HolTotal") / 60, "0.00")
+                                            tpRec.detCode = TxtHoliday.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("SickTotal") / 60, "0.00")
+                                            tpRec.detCode = TxtSick.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("OT1") / 60, "0.00")
+                                            tpRec.detCode = TxtOT1.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("OT2") / 60, "0.00")
+                                            tpRec.detCode = TxtOT2.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("OT3") / 60, "0.00")
+                                            tpRec.detCode = txtOT3.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("PTOTotal") / 60, "0.00")
+                                            tpRec.detCode = txtPTO.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("JuryTotal") / 60, "0.00")
+                                            tpRec.detCode = txtJury.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("BereavementTotal") / 60, "0.00")
+                                            tpRec.detCode = txtBereavement.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                            tpRec.hours = Format(.Item("ClockedTotal") / 60, "0.00")
+                                            ' Clocked time is written as the regular code and comes
+                                            ' last. The per-employee order is vacation, holiday, sick,
+                                            ' OT1, OT2, OT3, PTO, jury, bereavement, regular.
+                                            tpRec.detCode = TxtRegular.Text
+                                            If tpRec.hours > 0 Then
+                                                writer.WriteLine(txtCompanyID.Text + Comma + tpRec.Id + Comma + Comma + tpRec.detCode + Comma + "H" + Comma + tpRec.hours + Comma + "+,,,," + Quote + ProfName + Quote)
+                                            End If
+                                        End If
+                                    End With
+                                End If
+                            Else
+                                EmpName = .Rows(idx)("NameLong")
+                                MsgBox("Employee '" + EmpName + "' does not have a valid Alternative ID number" + vbLf + vbTab + "check the employee profile in ZalvaRex Central", MsgBoxStyle.OkOnly, "Heartland Export")
+                                MsgBox("Export was not successful!", MsgBoxStyle.Critical)
+                                writer.Close()
+                                Return
+                            End If
                         End If
-                    End If
-                    idx = idx + 1
-                Loop
+                        idx = idx + 1
+                    Loop
+                Catch ex As Exception
+                    ' A file that cannot be written, a failed totals read or an empty total ends the
+                    ' export. Lines already written stay in the file, as for a missing AltID.
+                    If writer IsNot Nothing Then writer.Close()
+                    MsgBox("Export was not successful!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical)
+                    Return
+                End Try
                 writer.Close()
                 MsgBox("The export was created successfully!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Successful Export")
             Else
