@@ -374,8 +374,7 @@ Public Class Exp_Heartland
         If FN <> "" Then
             Dim S As String
 
-            S = GetFileName(FN)
-            PeriodName = S
+            PeriodName = GetFileName(FN)
 
             S = GetDirectoryName(FN)
             S = GetFileName(S)
@@ -404,12 +403,10 @@ Public Class Exp_Heartland
     End Sub
     Public Function tpCheckForUpdates() As Boolean
         ' Run the updater
-        Dim String1 As String
         Dim startinfo As New System.Diagnostics.ProcessStartInfo()
         ' Format the updater startup info and then start the updater
-        String1 = Application.StartupPath()
         ' The updater is expected in a folder under the program's startup path.
-        startinfo.FileName = String1 + "\Payroll Export Updaters\Exp_Heartland_Updater.exe"
+        startinfo.FileName = Application.StartupPath() + "\Payroll Export Updaters\Exp_Heartland_Updater.exe"
         startinfo.Arguments = "/checknow"
 
         Dim PID As Integer
