@@ -62,7 +62,7 @@ Public Class Exp_Heartland
                 tpGetPeriodDates = True
             End With
         Catch ex As Exception
-            MsgBox("The pay period data could not be read from " & PPPath & "." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Exclamation, "Heartland Export")
+            MsgBox("The pay period data could not be read from " & PPPath & "." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Heartland Export")
         End Try
     End Function
     Private Sub NavigateRecords()
@@ -215,7 +215,7 @@ Public Class Exp_Heartland
                     ' A file that cannot be written, a failed totals read or an empty total ends the
                     ' export. Lines already written stay in the file, as for a missing AltID.
                     If writer IsNot Nothing Then writer.Close()
-                    MsgBox("Export was not successful!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical)
+                    MsgBox("Export was not successful!" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
                     Return
                 End Try
                 writer.Close()
@@ -433,7 +433,7 @@ Public Class Exp_Heartland
                 Process.Start(startinfo)
             Catch ex As Exception
                 MsgBox(ex.Message)
-                MsgBox("Failed to launch Heartland Updater." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Check to make sure that Heartland Updater is installed on this computer.", MsgBoxStyle.Exclamation)
+                MsgBox("Failed to launch Heartland Updater." & vbCrLf & vbCrLf & "Check to make sure that Heartland Updater is installed on this computer.", MsgBoxStyle.Exclamation)
             End Try
         End If
     End Function
@@ -485,7 +485,7 @@ Public Class Exp_Heartland
             GetDefinitions()
             FolderBrowser.SelectedPath = TxtFileLocation.Text
         Else
-            MsgBox("The data path has not been established." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Run 'tpCentral' and configure you software before attempting to export time data.", MsgBoxStyle.Information)
+            MsgBox("The data path has not been established." & vbCrLf & vbCrLf & "Run 'tpCentral' and configure you software before attempting to export time data.", MsgBoxStyle.Information)
             End
         End If
 
